@@ -213,9 +213,6 @@ Public Class Form1
         Loop
 
         sr.Close()       'ファイル閉じる
-        ' ST_Load is set only after the whole file is read. Until then the change handlers that
-        ' save settings return early, so a half-read file is never written back.
-        ST_Load = "1"
         If TimorSW = "0" Then
             Timer1.Stop()
             JST_TXT.Visible = False
@@ -259,6 +256,10 @@ Public Class Form1
         ' COMポートオープン失敗時　もすすめる
         TextBox2.Text = PortDt
         TextBox3.Text = Offset
+        ' ST_Load is set only after the whole file is read and the three boxes above are filled.
+        ' Until then the change handlers that save settings return early, so a half-read file is
+        ' never written back, and filling one box does not save the boxes still to be filled.
+        ST_Load = "1"
         '--------------------------------------------------------------------------------------
         'ＲＴＣ欄のローテーター向き設定をする
         '--------------------------------------------------------------------------------------
