@@ -9,7 +9,8 @@ Public Class SerialTests
             Assert.Equal(Color.Blue.ToArgb(), Rig.ScreenColor(f.PictureBox1, 160 + 60, 160).ToArgb())
             For Each chunk As String In {"XZ=123", "AZ=12X"}
                 rig.Send(chunk & vbCrLf)
-                Assert.True(Rig.Pump(Function() False, 300) Or f.SerialPort1.BytesToRead = 0)
+                Rig.Pump(Function() False, 300)
+                Assert.Equal(0, f.SerialPort1.BytesToRead)
                 Assert.Equal("90", f.Label1.Text)
             Next
         End Using
