@@ -6,10 +6,10 @@
  *   L     turns anticlockwise until 184
  *   R     turns clockwise until 179
  *   A     stops
- *   Yn1   sets option switch n on, Yn0 off
  * While turning it moves a few degrees every tenth of a second and sends AZ=### CR LF after each
- * step. Anything else is only printed. What arrives on its standard input is sent to the port as it
- * is, so that a test can play a controller that sends something else. */
+ * step. Anything else, such as the option switches' Yn1 and Yn0, is only printed. What arrives on
+ * its standard input is sent to the port as it is, so that a test can play a controller that sends
+ * something else. */
 #define _GNU_SOURCE
 #include <fcntl.h>
 #include <poll.h>
@@ -25,7 +25,6 @@
 
 static const char *link_path;
 static volatile sig_atomic_t stop;
-static int switches[9]; /* option switches 1 to 8 */
 
 static void on_signal(int sig) { (void)sig; stop = 1; }
 
@@ -105,9 +104,6 @@ int main(int argc, char **argv)
                     target = 179;
                 else if (strcmp(line, "A") == 0)
                     target = -1;
-                else if (line[0] == 'Y' && strlen(line) == 3 && line[1] >= '1' && line[1] <= '8'
-                         && (line[2] == '0' || line[2] == '1'))
-                    switches[line[1] - '0'] = line[2] - '0';
             }
             continue;
         }
