@@ -408,8 +408,8 @@ Public Class Form1
         Do While SerialPort1.BytesToRead > 0          'データが有る場合
             P_Data = SerialPort1.ReadExisting          ' 受信したデータの読取り
 
-            ' DataReceived runs on a worker thread, not the UI thread, which is why Lbl_ref and
-            ' Gr_Refresh are reached through Me.Invoke.
+            ' DataReceived runs on a worker thread, not the UI thread, which is why Lbl_ref,
+            ' Gr_Refresh and AZ_Change are reached through Me.Invoke.
             If Mid(P_Data, 1, 1) = "A" Then      ' コントローラからの受信データ（以外の場合破棄）Ver1033
                 ' A chunk is used only if it begins with "AZ=", the next three characters pass
                 ' IsAllDigit and it is at least six characters long, e.g. "AZ=123" plus a line
@@ -445,7 +445,7 @@ Public Class Form1
                     ' new ones are drawn.
                     Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Lbl_ref))
                     Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Gr_Refresh))
-                    Call AZ_Change(work)             ' 地図表示
+                    Me.Invoke(New Action(Of Object)(AddressOf Me.AZ_Change), work)             ' 地図表示
                     changeTB = "0"
                 ElseIf Len(P_Data) > 5 Then         '　１データ消去する
                     P_Data = Mid(P_Data, 2)

@@ -3,8 +3,12 @@ Public Class SerialTests
     Public Sub ReportedHeadingIsShownAndOtherChunksAreDropped()
         Using rig As New Rig()
             Dim f As Form1 = rig.Form
+            ' DataReceived runs on the port's own thread; the heading must reach Label1 on the form's.
+            Dim offThread As Boolean = False
+            AddHandler f.Label1.TextChanged, Sub() offThread = offThread Or f.Label1.InvokeRequired
             rig.Send("AZ=090" & vbCrLf)
             Assert.True(Rig.Pump(Function() f.Label1.Text = "90"), "Label1 shows " & f.Label1.Text)
+            Assert.False(offThread, "Label1 was set off the form's thread")
             Rig.Pump(Function() False, 100)
             Assert.Equal(Color.Blue.ToArgb(), Rig.ScreenColor(f.PictureBox1, 160 + 60, 160).ToArgb())
             For Each chunk As String In {"XZ=123", "AZ=12X"}
