@@ -405,8 +405,13 @@ Public Class Form1
             Label3.Text = "ﾎﾟｰﾄ = " & SerialPort1.IsOpen
             Exit Sub
         End If
-        Do While SerialPort1.BytesToRead > 0          'データが有る場合
-            P_Data = SerialPort1.ReadExisting          ' 受信したデータの読取り
+        ' The rest of a chunk is kept in P_Data and handled before the loop ends, so several readings
+        ' that arrive together are all processed. ReadExisting is called only when bytes wait.
+        Do While SerialPort1.BytesToRead > 0 Or Len(P_Data) > 5          'データが有る場合
+            If SerialPort1.BytesToRead > 0 Then P_Data = P_Data & SerialPort1.ReadExisting          ' 受信したデータの読取り
+            ' A port closed or failed meanwhile fails every read, and On Error Resume Next would
+            ' carry on into the loop for ever.
+            If Err.Number <> 0 Then Exit Sub
 
             ' DataReceived runs on a worker thread, not the UI thread, which is why Lbl_ref,
             ' Gr_Refresh and AZ_Change are reached through Me.Invoke.
@@ -418,10 +423,11 @@ Public Class Form1
                         IsAllDigit(Mid(P_Data, 4, 3)) And Len(P_Data) > 5 Then
                     '　コントローラへの方向指示角度を更新　Ver1060
                     If Not (changeTB = "1") Then            ' 異常復帰直後でない時
-                        ' An unchanged heading leaves the handler at once, so the map is redrawn
-                        ' only when the reading changes.
+                        ' An unchanged heading is skipped, so the map is redrawn only when the
+                        ' reading changes; the readings after it are still handled.
                         If changeDT = Trim(Mid(P_Data, 4, 3)) Then
-                            Exit Sub    '同じ値なら画面更新しないで処理する Ver1060
+                            P_Data = Mid(P_Data, 7)
+                            Continue Do    '同じ値なら画面更新しないで処理する Ver1060
                         End If
                     End If
                     ' For any reading 000–359 the two conversions below give back the same value:

@@ -42,9 +42,17 @@ Public Class SerialTests
     Public Sub ConnectButtonClosesAndOpensThePort()
         Using rig As New Rig()
             Dim f As Form1 = rig.Form
+            ' The port closes while a reading is in hand: its handler must end, not spin on the
+            ' closed port.
+            rig.Send("AZ=090" & vbCrLf)
+            Threading.Thread.Sleep(300)
             Rig.RaiseClick(f.But_OnOff)
             Assert.Equal({"切断中", "ﾎﾟｰﾄ = False"}, {f.But_OnOff.Text, f.Label3.Text})
             Assert.False(f.SerialPort1.IsOpen)
+            Rig.Pump(Function() False, 300)
+            Dim cpu As TimeSpan = Process.GetCurrentProcess().TotalProcessorTime
+            Rig.Pump(Function() False, 1000)
+            Assert.True(Process.GetCurrentProcess().TotalProcessorTime - cpu < TimeSpan.FromMilliseconds(500), "a handler spins on the closed port")
             Rig.RaiseClick(f.But_OnOff)
             Assert.Equal({"接続中", "ﾎﾟｰﾄ = True"}, {f.But_OnOff.Text, f.Label3.Text})
             Assert.True(f.SerialPort1.IsOpen)
