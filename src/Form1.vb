@@ -510,22 +510,24 @@ Public Class Form1
         ' The bar is 75% of half the width. At size 3 (320 px), sx = 160 and the bar is 120 px, so
         ' heading 90 ends near (280, 160) and heading 0 near (160, 40), with north up.
         X = sx * 0.75                       ' ローテータ方向引き直し
-        Y = X * Math.Cos(3.1459 / 180 * (90 - Course))     ' ローテータ方向引き直し
+        Y = X * Math.Cos(Math.PI / 180 * (90 - Course))     ' ローテータ方向引き直し
         x1 = Y + sx                                             ' 終点座標修正
         ' Screen y grows downward, hence the minus sign: headings near north give a small y1.
-        Y = -1 * X * Math.Sin(3.1459 / 180 * (90 - Course))    ' ローテータ方向引き直し
+        Y = -1 * X * Math.Sin(Math.PI / 180 * (90 - Course))    ' ローテータ方向引き直し
         ' y1 is offset by sx, not sy. This works only because PictureBox1 is square, and every
         ' size in NumericUpDown1_ValueChanged keeps it square.
         y1 = Y + sx                                             ' 終点座標修正
         ' Above 90, 450 − Course is used in place of 90 − Course; e.g. 180 gives 270 instead of
         ' −90.
         If Course > 90 Then      '　NNE-N-NNW の時
-            Y = X * Math.Cos(3.1459 / 180 * (450 - Course))    ' ローテータ方向引き直し
+            Y = X * Math.Cos(Math.PI / 180 * (450 - Course))    ' ローテータ方向引き直し
             x1 = Y + sx                                         ' 終点座標修正
-            Y = -1 * X * Math.Sin(3.1459 / 180 * (450 - Course)) ' ローテータ方向引き直し
+            Y = -1 * X * Math.Sin(Math.PI / 180 * (450 - Course)) ' ローテータ方向引き直し
             y1 = Y + sx                                         ' 終点座標修正
         End If
         seg.DrawLine(pin, sx, sy, x1, y1)
+        seg.Dispose()
+        pin.Dispose()
         '　ラベル１の内容表示
         Label1.Text = P_Henkan
     End Sub
@@ -550,17 +552,19 @@ Public Class Form1
         ' Its length is 85% of half the width.
         Course = CSng(Label5.Text)      ' コントローラの向き方向
         X = sx * 0.85                       ' 表示バーの長さ
-        Y = X * Math.Cos(3.1459 / 180 * (90 - Course))
+        Y = X * Math.Cos(Math.PI / 180 * (90 - Course))
         x1 = Y + sx                         ' 終点経度
-        Y = -1 * X * Math.Sin(3.1459 / 180 * (90 - Course))
+        Y = -1 * X * Math.Sin(Math.PI / 180 * (90 - Course))
         y1 = Y + sx                         ' 終点緯度
         If Course > 90 Then      '　NNE-N-NNW の時
-            Y = X * Math.Cos(3.1459 / 180 * (450 - Course))
+            Y = X * Math.Cos(Math.PI / 180 * (450 - Course))
             x1 = Y + sx                         ' 終点経度
-            Y = -1 * X * Math.Sin(3.1459 / 180 * (450 - Course))
+            Y = -1 * X * Math.Sin(Math.PI / 180 * (450 - Course))
             y1 = Y + sx                         ' 終点緯度
         End If
         seg.DrawLine(pin, sx, sy, x1, y1)
+        seg.Dispose()
+        pin.Dispose()
     End Sub
     '#########################################################################
     'アンテナのずれ を表示する
@@ -580,17 +584,19 @@ Public Class Form1
         sx = PictureBox1.ClientRectangle.Width / 2
         sy = PictureBox1.ClientRectangle.Height / 2
         X = sx * 0.85                       ' 表示バーの長さ
-        Y = X * Math.Cos(3.1459 / 180 * (90 - Course))
+        Y = X * Math.Cos(Math.PI / 180 * (90 - Course))
         x1 = Y + sx                         ' 終点経度
-        Y = -1 * X * Math.Sin(3.1459 / 180 * (90 - Course))
+        Y = -1 * X * Math.Sin(Math.PI / 180 * (90 - Course))
         y1 = Y + sx                         ' 終点緯度
         If Course > 90 Then      '　NNE-N-NNW の時
-            Y = X * Math.Cos(3.1459 / 180 * (450 - Course))
+            Y = X * Math.Cos(Math.PI / 180 * (450 - Course))
             x1 = Y + sx                         ' 終点経度
-            Y = -1 * X * Math.Sin(3.1459 / 180 * (450 - Course))
+            Y = -1 * X * Math.Sin(Math.PI / 180 * (450 - Course))
             y1 = Y + sx                         ' 終点緯度
         End If
         seg.DrawLine(pin, sx, sy, x1, y1)
+        seg.Dispose()
+        pin.Dispose()
     End Sub
 
     '#########################################################################
@@ -623,7 +629,7 @@ Public Class Form1
         ' centre.
         gs = b - x1
         ST1 = GH - y1
-        AZ = (Atn2(ST1, gs)) * 360 / (2 * 3.14) - 90
+        AZ = (Atn2(ST1, gs)) * 360 / (2 * Math.PI) - 90
         '----------------------------------------------------------------------------------
         ' AZ は90°原点の角度
         '----------------------------------------------------------------------------------
