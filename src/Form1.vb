@@ -681,6 +681,7 @@ Public Class Form1
     Private Sub BMP_Select(ByVal PicNo As String)
         On Error Resume Next
         Dim ftStr As String
+        Dim oldImage As Image = PictureBox1.Image
         If ST_Load = "" Then
             'バッーチ処理　　データがない場合はＳＴＲに初期データなし
             Exit Sub
@@ -731,6 +732,8 @@ Public Class Form1
                     ComboBox1.Text = "world5.bmp"           ' 図面WORLD5
                 End If
         End Select
+        ' The image replaced above is released, and with it its file.
+        If Not PictureBox1.Image Is oldImage Then oldImage.Dispose()
         Call Control0PT()       ' ローテーターオプションの表示設定
         Call Touroku_Click()
     End Sub
@@ -1070,6 +1073,11 @@ Public Class Form1
                "SW8 = " & SWbutton(8) & vbCrLf)
 
         sw.Close()       'ファイル閉じる
+        ' A file that could not be opened leaves sw empty, and On Error Resume Next skips the writes.
+        If sw Is Nothing Then
+            Label3.Text = "登録出来ませんでした。　ﾎﾟｰﾄ = " & SerialPort1.IsOpen
+            Exit Sub
+        End If
         Label3.Text = "登録終了　 ﾎﾟｰﾄ=" & SerialPort1.IsOpen & " X=" & Location_X & " Y=" & Location_Y
     End Sub
     '#########################################################################
