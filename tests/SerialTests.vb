@@ -42,8 +42,8 @@ Public Class SerialTests
     Public Sub ConnectButtonClosesAndOpensThePort()
         Using rig As New Rig()
             Dim f As Form1 = rig.Form
-            ' The port closes while a reading is in hand: its handler must end, not spin on the
-            ' closed port.
+            ' The port closes while a reading is in hand (the handler waits in Me.Invoke until the
+            ' form pumps again): the handler must then end, not spin on the closed port.
             rig.Send("AZ=090" & vbCrLf)
             Threading.Thread.Sleep(300)
             Rig.RaiseClick(f.But_OnOff)
