@@ -289,7 +289,7 @@ Public Class Form1
         ' ＢＧＡＲＴＣの処理が終わった後希望する位置に移動する
         '----------------------------------------------------------------------
         Me.Location = New System.Drawing.Point(Location_X, Location_Y)
-        Call Control0PT()       ' ローテーターオプションの表示設定        
+        Call ControlOPT()       ' ローテーターオプションの表示設定        
     End Sub
     '#########################################################################
     '　終了処理
@@ -323,14 +323,14 @@ Public Class Form1
     '
     Private Sub SW_Option_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SW_Option.CheckedChanged
         On Error Resume Next
-        Call Control0PT()           ' ローテーターオプションの表示設定
+        Call ControlOPT()           ' ローテーターオプションの表示設定
         ' Toggling the checkbox resizes the form and saves CONTROL POSITION at once.
         Call Touroku_Click()
     End Sub
     '-----------------------------------------------------------------
     ' ＲＴＣ欄の「ローテーター向き」を変更
     '
-    Private Sub Control0PT()
+    Private Sub ControlOPT()
         '---------------------------------
         'Form1の高さを絵に合わせて変更（１－１．Form1の高さ設定)
         '---------------------------------
@@ -734,7 +734,7 @@ Public Class Form1
         End Select
         ' The image replaced above is released, and with it its file.
         If Not PictureBox1.Image Is oldImage Then oldImage.Dispose()
-        Call Control0PT()       ' ローテーターオプションの表示設定
+        Call ControlOPT()       ' ローテーターオプションの表示設定
         Call Touroku_Click()
     End Sub
     '#########################################################################
@@ -799,7 +799,7 @@ Public Class Form1
         SWB7.Width = Wid_Hit
         SWB8.Width = Wid_Hit
 
-        Call Control0PT()       ' ローテーターオプションの表示設定
+        Call ControlOPT()       ' ローテーターオプションの表示設定
         ' ---------------------------------------------------------------------
         ' 　設定の登録
         ' --------------------------------------------------------------------
